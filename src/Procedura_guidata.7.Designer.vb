@@ -1,0 +1,55 @@
+Partial Public Class Procedura_guidata
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblIN7descrFault As System.Windows.Forms.Label
+    Friend WithEvents Label161 As System.Windows.Forms.Label
+    Friend WithEvents Label165 As System.Windows.Forms.Label
+    Friend WithEvents Label182 As System.Windows.Forms.Label
+    Friend WithEvents cmbIN78filtro As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbIN78rej As System.Windows.Forms.ComboBox
+    Friend WithEvents txtIN8 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIN7 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIN6 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIN5 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIN4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIN3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIN2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIN1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblTestIN7 As System.Windows.Forms.Label
+    Friend WithEvents lblTestIN6 As System.Windows.Forms.Label
+    Friend WithEvents txtTestIN8inizioScala As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents lblTestIN8 As System.Windows.Forms.Label
+    Friend WithEvents pbIN8fault As System.Windows.Forms.PictureBox
+    Friend WithEvents txtTestIN7inizioScala As System.Windows.Forms.TextBox
+    Friend WithEvents Label76 As System.Windows.Forms.Label
+    Friend WithEvents pbIN7fault As System.Windows.Forms.PictureBox
+    Friend WithEvents txtTestIN6inizioScala As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents pbIN6fault As System.Windows.Forms.PictureBox
+    Friend WithEvents txtTestIN5inizioScala As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents lblTestIN5 As System.Windows.Forms.Label
+    Friend WithEvents pbIN5fault As System.Windows.Forms.PictureBox
+    Friend WithEvents lblTestIN3 As System.Windows.Forms.Label
+    Friend WithEvents lblTestIN2 As System.Windows.Forms.Label
+    Friend WithEvents txtTestIN4inizioScala As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lblTestIN4 As System.Windows.Forms.Label
+    Friend WithEvents pbIN4fault As System.Windows.Forms.PictureBox
+    Friend WithEvents txtTestIN3inizioScala As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents pbIN3fault As System.Windows.Forms.PictureBox
+    Friend WithEvents txtTestIN2inizioScala As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents pbIN2fault As System.Windows.Forms.PictureBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txtTestIN1inizioScala As System.Windows.Forms.TextBox
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents pbErrInt As System.Windows.Forms.PictureBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents lblTestIN1 As System.Windows.Forms.Label
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents pbIN1fault As System.Windows.Forms.PictureBox
+End Class
