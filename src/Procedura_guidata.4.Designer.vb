@@ -1,16 +1,16 @@
 Partial Class Procedura_guidata
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents gbIN1 As Controlli.DratefenGroupBox
+    Friend WithEvents gbIN1 As EasyZC8TC.DratefenGroupBox
     Friend WithEvents cmbIN12rej As System.Windows.Forms.ComboBox
     Friend WithEvents lblIN1descrFault As System.Windows.Forms.Label
     Friend WithEvents Label7 As System.Windows.Forms.Label
-    Friend WithEvents TabPage31 As Controlli.DratefenTabPage
+    Friend WithEvents TabPage31 As EasyZC8TC.DratefenTabPage
     Friend WithEvents Label107 As System.Windows.Forms.Label
     Friend WithEvents Label106 As System.Windows.Forms.Label
     Friend WithEvents btnStopRicAut As System.Windows.Forms.Button
     Friend WithEvents pBarRicercaAut As System.Windows.Forms.ProgressBar
-    Friend WithEvents TabPage30 As Controlli.DratefenTabPage
+    Friend WithEvents TabPage30 As EasyZC8TC.DratefenTabPage
     Friend WithEvents Label85 As System.Windows.Forms.Label
     Friend WithEvents Label137 As System.Windows.Forms.Label
     Friend WithEvents Label136 As System.Windows.Forms.Label
@@ -22,20 +22,20 @@ Partial Class Procedura_guidata
     Friend WithEvents btnOffline As System.Windows.Forms.Button
     Friend WithEvents btnRicercaAut As System.Windows.Forms.Button
     Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
-    Friend WithEvents TabPage35 As Controlli.DratefenTabPage
+    Friend WithEvents TabPage35 As EasyZC8TC.DratefenTabPage
     Friend WithEvents Label124 As System.Windows.Forms.Label
     Friend WithEvents Label_versione As System.Windows.Forms.Label
     Friend WithEvents Label123 As System.Windows.Forms.Label
-    Friend WithEvents tabControl As Controlli.DratefenTabControl
-    Friend WithEvents DratefenGroupBox18 As Controlli.DratefenGroupBox
+    Friend WithEvents tabControl As EasyZC8TC.DratefenTabControl
+    Friend WithEvents DratefenGroupBox18 As EasyZC8TC.DratefenGroupBox
     Friend WithEvents Label115 As System.Windows.Forms.Label
     Friend WithEvents btnRicercaMan As System.Windows.Forms.Button
     Friend WithEvents Label116 As System.Windows.Forms.Label
-    Friend WithEvents TabPage9 As Controlli.DratefenTabPage
+    Friend WithEvents TabPage9 As EasyZC8TC.DratefenTabPage
     Friend WithEvents Label89 As System.Windows.Forms.Label
     Friend WithEvents ComboBoxNewParity As System.Windows.Forms.ComboBox
     Friend WithEvents Label119 As System.Windows.Forms.Label
-    Friend WithEvents GroupBox43 As Controlli.DratefenGroupBox
+    Friend WithEvents GroupBox43 As EasyZC8TC.DratefenGroupBox
     Friend WithEvents Label148 As System.Windows.Forms.Label
     Friend WithEvents cmbMBon As System.Windows.Forms.ComboBox
     Friend WithEvents Label162 As System.Windows.Forms.Label
@@ -58,7 +58,7 @@ Partial Class Procedura_guidata
     Friend WithEvents Label193 As System.Windows.Forms.Label
     Friend WithEvents Label46 As System.Windows.Forms.Label
     Friend WithEvents Btn_InviaCfg As System.Windows.Forms.Button
-    Friend WithEvents DratefenGroupBox1 As Controlli.DratefenGroupBox
+    Friend WithEvents DratefenGroupBox1 As EasyZC8TC.DratefenGroupBox
     Friend WithEvents LabelBaud As System.Windows.Forms.Label
     Friend WithEvents LabelAddr As System.Windows.Forms.Label
     Friend WithEvents picSwitchAddr3 As System.Windows.Forms.PictureBox

@@ -448,7 +448,7 @@ Partial Public Class Procedura_guidata
             Dim MyParity As Parity
             If cmbModbusParity.SelectedIndex = 0 Then
                 MyParity = Parity.None
-            ElseIf cmbModbusParity.SelectedIndex = 1 Then
+            ElseIf cmbModbusParity.SelectedIndex = 2 Then
                 MyParity = Parity.Even
             Else
                 MyParity = Parity.Odd

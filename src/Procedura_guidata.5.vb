@@ -183,8 +183,8 @@ Partial Public Class Procedura_guidata
                 lblTestIN2.Text = "mV"
             Else
                 rx_Voltage(0) = False
-                lblTestIN1.Text = "�C"
-                lblTestIN2.Text = "�C"
+                lblTestIN1.Text = "°C"
+                lblTestIN2.Text = "°C"
             End If
 
             pBarReading.Value = 40
@@ -220,8 +220,8 @@ Partial Public Class Procedura_guidata
                 lblTestIN4.Text = "mV"
             Else
                 rx_Voltage(1) = False
-                lblTestIN3.Text = "�C"
-                lblTestIN4.Text = "�C"
+                lblTestIN3.Text = "°C"
+                lblTestIN4.Text = "°C"
             End If
             pBarReading.Value = 60
 
@@ -256,8 +256,8 @@ Partial Public Class Procedura_guidata
                 lblTestIN6.Text = "mV"
             Else
                 rx_Voltage(2) = False
-                lblTestIN5.Text = "�C"
-                lblTestIN6.Text = "�C"
+                lblTestIN5.Text = "°C"
+                lblTestIN6.Text = "°C"
             End If
             pBarReading.Value = 80
 
@@ -292,8 +292,8 @@ Partial Public Class Procedura_guidata
                 lblTestIN8.Text = "mV"
             Else
                 rx_Voltage(3) = False
-                lblTestIN7.Text = "�C"
-                lblTestIN8.Text = "�C"
+                lblTestIN7.Text = "°C"
+                lblTestIN8.Text = "°C"
             End If
 
             ' Nine registers from 2 are read. Indices 0 to 7 are the IN1 to IN8 readings. Index 8
@@ -439,7 +439,7 @@ Partial Public Class Procedura_guidata
 
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
         wkdir = INI_LEGGI(inifile, sezGenerale, keyWkDir, "")
         Dim fbd As New FolderBrowserDialog
         fbd.Description = My.Resources.WorkDir
