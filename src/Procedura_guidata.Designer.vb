@@ -384,6 +384,8 @@ Partial Class Procedura_guidata
         '
         Me.tabControl.Location = New System.Drawing.Point(12, 27)
         Me.tabControl.Size = New System.Drawing.Size(600, 400)
+        ' off the tab order: the wizard swaps its only page, and focus must not fall on the empty strip
+        Me.tabControl.TabStop = False
         Me.tabControl.Controls.Add(Me.TabPage35)
         Me.tabControl.Controls.Add(Me.TabPage30)
         Me.tabControl.Controls.Add(Me.TabPage31)

@@ -41,6 +41,7 @@ Public Class WizardTests
             f.btnIndietro.PerformClick()
             Assert.Same(p, Pagina(f))
         Next
+        f.btnOffline.Focus()    ' as a mouse click does: the focused button leaves with its page
         f.btnOffline.PerformClick()
         f.ButtonHome.PerformClick()
         Assert.Same(f.TabPage30, Pagina(f))
