@@ -60,6 +60,13 @@ Public Class clsModbus
         Return crc
     End Function
 
+    ''' <summary>
+    ''' True when the last two of the frame's n bytes are the CRC of the others.
+    ''' </summary>
+    Friend Shared Function CrcValido(ByVal b As IList(Of Byte), ByVal n As Integer) As Boolean
+        Return Crc16(b, n - 2) = b(n - 2) + 256 * b(n - 1)
+    End Function
+
     ' Sends address + pdu + CRC and waits for a reply of lunghezza bytes with the same address and
     ' function and a good CRC, nRetry attempts in all. A closed port is opened again first.
     Private Function richiesta(ByVal pdu As List(Of Byte), ByVal lunghezza As Integer) As Byte()
@@ -86,7 +93,7 @@ Public Class clsModbus
                     End If
                 Loop
 
-                If r.Count >= lunghezza AndAlso r(0) = pdu(0) AndAlso r(1) = pdu(1) AndAlso Crc16(r, lunghezza - 2) = r(lunghezza - 2) + 256 * r(lunghezza - 1) Then
+                If r.Count >= lunghezza AndAlso r(0) = pdu(0) AndAlso r(1) = pdu(1) AndAlso CrcValido(r, lunghezza) Then
                     Return r.Take(lunghezza).ToArray()
                 End If
             Catch ex As Exception

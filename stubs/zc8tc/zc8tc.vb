@@ -37,7 +37,7 @@ Module zc8tc
             If buf.Count < lunghezza Then Continue Do
             Dim richiesta As List(Of Byte) = buf.GetRange(0, lunghezza)
             buf.Clear()
-            If richiesta(0) <> indirizzo OrElse clsModbus.Crc16(richiesta, lunghezza - 2) <> richiesta(lunghezza - 2) + 256 * richiesta(lunghezza - 1) Then Continue Do
+            If richiesta(0) <> indirizzo OrElse Not clsModbus.CrcValido(richiesta, lunghezza) Then Continue Do
 
             Dim risposta As List(Of Byte) = rispondi(richiesta)
             If risposta Is Nothing Then Continue Do
