@@ -219,6 +219,12 @@ Partial Public Class Procedura_guidata
         decodeCmb(cmbIN8fault, INI_LEGGI(f, sezMain, KeyIn8faultMode, ""))
         inVfault(7) = CDbl(INI_LEGGI(f, sezMain, KeyIn8faultValue, ""))
 
+        ' The fault-value boxes, which the sends read, take the loaded values within each pair's
+        ' unit limits.
+        setStato3()
+        setStato4()
+        setStato5()
+        setStato13()
 
         enChange = True
 

@@ -553,6 +553,16 @@ Partial Public Class Procedura_guidata
             numIN6fault.Value = getFloat(reply, 11)
             numIN7fault.Value = getFloat(reply, 13)
             numIN8fault.Value = getFloat(reply, 15)
+            ' inVfault keeps what the boxes now hold, as setStato3/4/5/13 and the save to file
+            ' read it from there.
+            inVfault(0) = CDbl(numIN1fault.Value)
+            inVfault(1) = CDbl(numIN2fault.Value)
+            inVfault(2) = CDbl(numIN3fault.Value)
+            inVfault(3) = CDbl(numIN4fault.Value)
+            inVfault(4) = CDbl(numIN5fault.Value)
+            inVfault(5) = CDbl(numIN6fault.Value)
+            inVfault(6) = CDbl(numIN7fault.Value)
+            inVfault(7) = CDbl(numIN8fault.Value)
 
 
             '-----------------------------------

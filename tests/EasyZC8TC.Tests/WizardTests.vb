@@ -150,11 +150,19 @@ Public Class WizardTests
         Dim cfg = Path.Combine(cartella, "carica.zc8tc")
         File.WriteAllText(cfg, File.ReadAllText(Procedura_guidata.default_ini).Replace("IN4 MODE=K,1", "IN4 MODE=T,3").
             Replace("IN34 UNIT=°C,0", "IN34 UNIT=mV,1").Replace("IN4 FAULT VALUE=0", "IN4 FAULT VALUE=-12.25").
-            Replace("IN2 FAULT MODE=Fixed value,0", "IN2 FAULT MODE=Last value,1").Replace("CAN BAUD=2400 baud,0", "CAN BAUD=x,6"))
-        CaricaOffline(f, cfg)
+            Replace("IN2 FAULT MODE=Fixed value,0", "IN2 FAULT MODE=Last value,1").Replace("CAN BAUD=2400 baud,0", "CAN BAUD=x,6").
+            Replace("IN1 FAULT VALUE=0", "IN1 FAULT VALUE=21.5").Replace("IN7 FAULT VALUE=0", "IN7 FAULT VALUE=999.9"))
+        Connetti(f)
+        f.btnModCfg.PerformClick()
+        FileScelto = cfg
+        f.btnLoadFile.PerformClick()
         Assert.Same(f.TabPage29, Pagina(f))
         Assert.Equal(1, f.cmbIN2fault.SelectedIndex)
         Assert.Equal(6, f.ComboBoxNewBaud.SelectedIndex)
+        ' sent straight from the loaded page: the file's fault values reach registers 27..42
+        f.btnSendStrum.PerformClick()
+        Assert.Equal({R.SendOk}, Messaggi.Skip(1))
+        Assert.Equal({&H41AC, 0, 0, 0, 0, 0, &HC144, 0, 0, 0, 0, 0, &H4479, &HF99A, 0, 0}, Registri(27, 16))
         f.btnChangeCfg.PerformClick()
         f.btnAvanti.PerformClick()
         Assert.Equal("T", f.cmbIN4tipo.Text)
@@ -166,7 +174,7 @@ Public Class WizardTests
     <Fact>
     Public Sub LoadFromInstrumentFillsTheForm()
         Registri(45, 2, {1, 3})
-        Registri(26, 5, {&H4000, &H4148, 0, &HC120, 0})     ' IN2 alarm; IN1 12.5, IN2 -10
+        Registri(26, 17, {&H4000, &H4148, 0, &HC120, 0, 0, 0, 0, 0, &HC54C, &HCB33, 0, 0, 0, 0, &HC220, 0})   ' IN2 alarm; IN1 12.5, IN2 -10, IN5 -3276.7, IN8 -40
         Registri(409, 8, {1, 0, 1, 1, 1, 2, 4, 0})           ' IN3 type N, mV, external, 60 Hz, medium
         Dim f = Apri()
         Connetti(f)
@@ -182,6 +190,12 @@ Public Class WizardTests
         Assert.Equal("N", f.cmbIN3tipo.Text)
         Assert.Equal("Off", f.cmbIN4tipo.Text)
         Assert.Equal({"mV", "External", "60 Hz", "Medium"}, {f.cmbIN34unit.Text, f.cmbIN34giunto.Text, f.cmbIN34rej.Text, f.cmbIN34filtro.Text})
+        ' the values read stay when the pages are drawn again
+        f.btnChangeCfg.PerformClick()
+        For i = 1 To 3
+            f.btnAvanti.PerformClick()
+        Next
+        Assert.Equal({12.5D, -10D, -3276.7D, -40D}, {f.numIN1fault.Value, f.numIN2fault.Value, f.numIN5fault.Value, f.numIN8fault.Value})
         Chiudi(f)
     End Sub
 
