@@ -81,6 +81,7 @@ Partial Class Procedura_guidata
     'NOTE: The following procedure is required by the Windows Form Designer
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Procedura_guidata))
         Me.components = New System.ComponentModel.Container()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.FileToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
@@ -357,28 +358,28 @@ Partial Class Procedura_guidata
         '
         'FileToolStripMenuItem1
         '
-        Me.FileToolStripMenuItem1.Text = "File"
+        resources.ApplyResources(Me.FileToolStripMenuItem1, "FileToolStripMenuItem1")
         Me.FileToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.LinguaToolStripMenuItem1, Me.ControllaAggiornamentoToolStripMenuItem1, Me.HelpToolStripMenuItem1, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem})
         '
         'LinguaToolStripMenuItem1
         '
-        Me.LinguaToolStripMenuItem1.Text = "Language"
+        resources.ApplyResources(Me.LinguaToolStripMenuItem1, "LinguaToolStripMenuItem1")
         '
         'ControllaAggiornamentoToolStripMenuItem1
         '
-        Me.ControllaAggiornamentoToolStripMenuItem1.Text = "Check for updates"
+        resources.ApplyResources(Me.ControllaAggiornamentoToolStripMenuItem1, "ControllaAggiornamentoToolStripMenuItem1")
         '
         'HelpToolStripMenuItem1
         '
-        Me.HelpToolStripMenuItem1.Text = "Help"
+        resources.ApplyResources(Me.HelpToolStripMenuItem1, "HelpToolStripMenuItem1")
         '
         'ToolStripMenuItem1
         '
-        Me.ToolStripMenuItem1.Text = "Working folder"
+        resources.ApplyResources(Me.ToolStripMenuItem1, "ToolStripMenuItem1")
         '
         'ExitToolStripMenuItem
         '
-        Me.ExitToolStripMenuItem.Text = "Exit"
+        resources.ApplyResources(Me.ExitToolStripMenuItem, "ExitToolStripMenuItem")
         '
         'tabControl
         '
@@ -416,7 +417,7 @@ Partial Class Procedura_guidata
         '
         Me.Label123.Location = New System.Drawing.Point(20, 20)
         Me.Label123.Size = New System.Drawing.Size(550, 50)
-        Me.Label123.Text = "This wizard configures and tests a ZC8TC eight-input thermocouple module over Modbus RTU. Press Next to start."
+        resources.ApplyResources(Me.Label123, "Label123")
         '
         'Label_versione
         '
@@ -436,19 +437,19 @@ Partial Class Procedura_guidata
         '
         Me.btnRicercaAut.Location = New System.Drawing.Point(20, 20)
         Me.btnRicercaAut.Size = New System.Drawing.Size(200, 30)
-        Me.btnRicercaAut.Text = "Automatic search"
+        resources.ApplyResources(Me.btnRicercaAut, "btnRicercaAut")
         '
         'btnRicercaMan
         '
         Me.btnRicercaMan.Location = New System.Drawing.Point(20, 60)
         Me.btnRicercaMan.Size = New System.Drawing.Size(200, 30)
-        Me.btnRicercaMan.Text = "Manual connection"
+        resources.ApplyResources(Me.btnRicercaMan, "btnRicercaMan")
         '
         'btnOffline
         '
         Me.btnOffline.Location = New System.Drawing.Point(20, 100)
         Me.btnOffline.Size = New System.Drawing.Size(200, 30)
-        Me.btnOffline.Text = "Work offline"
+        resources.ApplyResources(Me.btnOffline, "btnOffline")
         '
         'TabPage31
         '
@@ -462,7 +463,7 @@ Partial Class Procedura_guidata
         '
         Me.Label106.AutoSize = True
         Me.Label106.Location = New System.Drawing.Point(20, 20)
-        Me.Label106.Text = "Searching for the instrument..."
+        resources.ApplyResources(Me.Label106, "Label106")
         '
         'pBarRicercaAut
         '
@@ -473,7 +474,7 @@ Partial Class Procedura_guidata
         '
         Me.btnStopRicAut.Location = New System.Drawing.Point(20, 85)
         Me.btnStopRicAut.Size = New System.Drawing.Size(100, 30)
-        Me.btnStopRicAut.Text = "Stop"
+        resources.ApplyResources(Me.btnStopRicAut, "btnStopRicAut")
         '
         'TabPage2
         '
@@ -507,12 +508,12 @@ Partial Class Procedura_guidata
         '
         Me.Label62.AutoSize = True
         Me.Label62.Location = New System.Drawing.Point(10, 25)
-        Me.Label62.Text = "Type"
+        resources.ApplyResources(Me.Label62, "Label62")
         '
         'cmbIN1tipo
         '
         Me.cmbIN1tipo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN1tipo.Items.AddRange(New Object() {"Off", "K", "J", "T", "E", "N", "R", "S", "B"})
+        Me.cmbIN1tipo.Items.AddRange(New Object() {resources.GetString("cmbIN1tipo.Items"), "K", "J", "T", "E", "N", "R", "S", "B"})
         Me.cmbIN1tipo.Location = New System.Drawing.Point(110, 22)
         Me.cmbIN1tipo.Size = New System.Drawing.Size(150, 21)
         '
@@ -520,12 +521,12 @@ Partial Class Procedura_guidata
         '
         Me.lblIN1descr.AutoSize = True
         Me.lblIN1descr.Location = New System.Drawing.Point(10, 55)
-        Me.lblIN1descr.Text = "On fault"
+        resources.ApplyResources(Me.lblIN1descr, "lblIN1descr")
         '
         'cmbIN1fault
         '
         Me.cmbIN1fault.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN1fault.Items.AddRange(New Object() {"Fixed value", "Last value"})
+        Me.cmbIN1fault.Items.AddRange(New Object() {resources.GetString("cmbIN1fault.Items"), resources.GetString("cmbIN1fault.Items1")})
         Me.cmbIN1fault.Location = New System.Drawing.Point(110, 52)
         Me.cmbIN1fault.Size = New System.Drawing.Size(150, 21)
         '
@@ -533,7 +534,7 @@ Partial Class Procedura_guidata
         '
         Me.lblIN1descrFault.AutoSize = True
         Me.lblIN1descrFault.Location = New System.Drawing.Point(10, 85)
-        Me.lblIN1descrFault.Text = "Fault value"
+        resources.ApplyResources(Me.lblIN1descrFault, "lblIN1descrFault")
         '
         'numIN1fault
         '
@@ -566,12 +567,12 @@ Partial Class Procedura_guidata
         '
         Me.Label56.AutoSize = True
         Me.Label56.Location = New System.Drawing.Point(10, 25)
-        Me.Label56.Text = "Type"
+        resources.ApplyResources(Me.Label56, "Label56")
         '
         'cmbIN2tipo
         '
         Me.cmbIN2tipo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN2tipo.Items.AddRange(New Object() {"Off", "K", "J", "T", "E", "N", "R", "S", "B"})
+        Me.cmbIN2tipo.Items.AddRange(New Object() {resources.GetString("cmbIN2tipo.Items"), "K", "J", "T", "E", "N", "R", "S", "B"})
         Me.cmbIN2tipo.Location = New System.Drawing.Point(110, 22)
         Me.cmbIN2tipo.Size = New System.Drawing.Size(150, 21)
         '
@@ -579,12 +580,12 @@ Partial Class Procedura_guidata
         '
         Me.lblIN2descr.AutoSize = True
         Me.lblIN2descr.Location = New System.Drawing.Point(10, 55)
-        Me.lblIN2descr.Text = "On fault"
+        resources.ApplyResources(Me.lblIN2descr, "lblIN2descr")
         '
         'cmbIN2fault
         '
         Me.cmbIN2fault.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN2fault.Items.AddRange(New Object() {"Fixed value", "Last value"})
+        Me.cmbIN2fault.Items.AddRange(New Object() {resources.GetString("cmbIN2fault.Items"), resources.GetString("cmbIN2fault.Items1")})
         Me.cmbIN2fault.Location = New System.Drawing.Point(110, 52)
         Me.cmbIN2fault.Size = New System.Drawing.Size(150, 21)
         '
@@ -592,7 +593,7 @@ Partial Class Procedura_guidata
         '
         Me.lblIN2descrFault.AutoSize = True
         Me.lblIN2descrFault.Location = New System.Drawing.Point(10, 85)
-        Me.lblIN2descrFault.Text = "Fault value"
+        resources.ApplyResources(Me.lblIN2descrFault, "lblIN2descrFault")
         '
         'numIN2fault
         '
@@ -612,7 +613,7 @@ Partial Class Procedura_guidata
         '
         Me.Label55.AutoSize = True
         Me.Label55.Location = New System.Drawing.Point(20, 150)
-        Me.Label55.Text = "Unit"
+        resources.ApplyResources(Me.Label55, "Label55")
         '
         'cmbIN12unit
         '
@@ -625,12 +626,12 @@ Partial Class Procedura_guidata
         '
         Me.Label45.AutoSize = True
         Me.Label45.Location = New System.Drawing.Point(20, 180)
-        Me.Label45.Text = "Cold junction"
+        resources.ApplyResources(Me.Label45, "Label45")
         '
         'cmbIN12giunto
         '
         Me.cmbIN12giunto.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN12giunto.Items.AddRange(New Object() {"Internal", "External"})
+        Me.cmbIN12giunto.Items.AddRange(New Object() {resources.GetString("cmbIN12giunto.Items"), resources.GetString("cmbIN12giunto.Items1")})
         Me.cmbIN12giunto.Location = New System.Drawing.Point(130, 177)
         Me.cmbIN12giunto.Size = New System.Drawing.Size(150, 21)
         '
@@ -638,7 +639,7 @@ Partial Class Procedura_guidata
         '
         Me.Label7.AutoSize = True
         Me.Label7.Location = New System.Drawing.Point(20, 210)
-        Me.Label7.Text = "Rejection"
+        resources.ApplyResources(Me.Label7, "Label7")
         '
         'cmbIN12rej
         '
@@ -651,12 +652,12 @@ Partial Class Procedura_guidata
         '
         Me.Label130.AutoSize = True
         Me.Label130.Location = New System.Drawing.Point(20, 240)
-        Me.Label130.Text = "Filter"
+        resources.ApplyResources(Me.Label130, "Label130")
         '
         'cmbIN12filtro
         '
         Me.cmbIN12filtro.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN12filtro.Items.AddRange(New Object() {"Off", "Low", "Medium", "High"})
+        Me.cmbIN12filtro.Items.AddRange(New Object() {resources.GetString("cmbIN12filtro.Items"), resources.GetString("cmbIN12filtro.Items1"), resources.GetString("cmbIN12filtro.Items2"), resources.GetString("cmbIN12filtro.Items3")})
         Me.cmbIN12filtro.Location = New System.Drawing.Point(130, 237)
         Me.cmbIN12filtro.Size = New System.Drawing.Size(150, 21)
         '
@@ -692,12 +693,12 @@ Partial Class Procedura_guidata
         '
         Me.Label67.AutoSize = True
         Me.Label67.Location = New System.Drawing.Point(10, 25)
-        Me.Label67.Text = "Type"
+        resources.ApplyResources(Me.Label67, "Label67")
         '
         'cmbIN3tipo
         '
         Me.cmbIN3tipo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN3tipo.Items.AddRange(New Object() {"Off", "K", "J", "T", "E", "N", "R", "S", "B"})
+        Me.cmbIN3tipo.Items.AddRange(New Object() {resources.GetString("cmbIN3tipo.Items"), "K", "J", "T", "E", "N", "R", "S", "B"})
         Me.cmbIN3tipo.Location = New System.Drawing.Point(110, 22)
         Me.cmbIN3tipo.Size = New System.Drawing.Size(150, 21)
         '
@@ -705,12 +706,12 @@ Partial Class Procedura_guidata
         '
         Me.lblIN3descr.AutoSize = True
         Me.lblIN3descr.Location = New System.Drawing.Point(10, 55)
-        Me.lblIN3descr.Text = "On fault"
+        resources.ApplyResources(Me.lblIN3descr, "lblIN3descr")
         '
         'cmbIN3fault
         '
         Me.cmbIN3fault.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN3fault.Items.AddRange(New Object() {"Fixed value", "Last value"})
+        Me.cmbIN3fault.Items.AddRange(New Object() {resources.GetString("cmbIN3fault.Items"), resources.GetString("cmbIN3fault.Items1")})
         Me.cmbIN3fault.Location = New System.Drawing.Point(110, 52)
         Me.cmbIN3fault.Size = New System.Drawing.Size(150, 21)
         '
@@ -718,7 +719,7 @@ Partial Class Procedura_guidata
         '
         Me.lblIN3descrFault.AutoSize = True
         Me.lblIN3descrFault.Location = New System.Drawing.Point(10, 85)
-        Me.lblIN3descrFault.Text = "Fault value"
+        resources.ApplyResources(Me.lblIN3descrFault, "lblIN3descrFault")
         '
         'numIN3fault
         '
@@ -751,12 +752,12 @@ Partial Class Procedura_guidata
         '
         Me.Label41.AutoSize = True
         Me.Label41.Location = New System.Drawing.Point(10, 25)
-        Me.Label41.Text = "Type"
+        resources.ApplyResources(Me.Label41, "Label41")
         '
         'cmbIN4tipo
         '
         Me.cmbIN4tipo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN4tipo.Items.AddRange(New Object() {"Off", "K", "J", "T", "E", "N", "R", "S", "B"})
+        Me.cmbIN4tipo.Items.AddRange(New Object() {resources.GetString("cmbIN4tipo.Items"), "K", "J", "T", "E", "N", "R", "S", "B"})
         Me.cmbIN4tipo.Location = New System.Drawing.Point(110, 22)
         Me.cmbIN4tipo.Size = New System.Drawing.Size(150, 21)
         '
@@ -764,12 +765,12 @@ Partial Class Procedura_guidata
         '
         Me.lblIN4descr.AutoSize = True
         Me.lblIN4descr.Location = New System.Drawing.Point(10, 55)
-        Me.lblIN4descr.Text = "On fault"
+        resources.ApplyResources(Me.lblIN4descr, "lblIN4descr")
         '
         'cmbIN4fault
         '
         Me.cmbIN4fault.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN4fault.Items.AddRange(New Object() {"Fixed value", "Last value"})
+        Me.cmbIN4fault.Items.AddRange(New Object() {resources.GetString("cmbIN4fault.Items"), resources.GetString("cmbIN4fault.Items1")})
         Me.cmbIN4fault.Location = New System.Drawing.Point(110, 52)
         Me.cmbIN4fault.Size = New System.Drawing.Size(150, 21)
         '
@@ -777,7 +778,7 @@ Partial Class Procedura_guidata
         '
         Me.lblIN4descrFault.AutoSize = True
         Me.lblIN4descrFault.Location = New System.Drawing.Point(10, 85)
-        Me.lblIN4descrFault.Text = "Fault value"
+        resources.ApplyResources(Me.lblIN4descrFault, "lblIN4descrFault")
         '
         'numIN4fault
         '
@@ -797,7 +798,7 @@ Partial Class Procedura_guidata
         '
         Me.Label61.AutoSize = True
         Me.Label61.Location = New System.Drawing.Point(20, 150)
-        Me.Label61.Text = "Unit"
+        resources.ApplyResources(Me.Label61, "Label61")
         '
         'cmbIN34unit
         '
@@ -810,12 +811,12 @@ Partial Class Procedura_guidata
         '
         Me.Label66.AutoSize = True
         Me.Label66.Location = New System.Drawing.Point(20, 180)
-        Me.Label66.Text = "Cold junction"
+        resources.ApplyResources(Me.Label66, "Label66")
         '
         'cmbIN34giunto
         '
         Me.cmbIN34giunto.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN34giunto.Items.AddRange(New Object() {"Internal", "External"})
+        Me.cmbIN34giunto.Items.AddRange(New Object() {resources.GetString("cmbIN34giunto.Items"), resources.GetString("cmbIN34giunto.Items1")})
         Me.cmbIN34giunto.Location = New System.Drawing.Point(130, 177)
         Me.cmbIN34giunto.Size = New System.Drawing.Size(150, 21)
         '
@@ -823,7 +824,7 @@ Partial Class Procedura_guidata
         '
         Me.Label77.AutoSize = True
         Me.Label77.Location = New System.Drawing.Point(20, 210)
-        Me.Label77.Text = "Rejection"
+        resources.ApplyResources(Me.Label77, "Label77")
         '
         'cmbIN34rej
         '
@@ -836,12 +837,12 @@ Partial Class Procedura_guidata
         '
         Me.Label80.AutoSize = True
         Me.Label80.Location = New System.Drawing.Point(20, 240)
-        Me.Label80.Text = "Filter"
+        resources.ApplyResources(Me.Label80, "Label80")
         '
         'cmbIN34filtro
         '
         Me.cmbIN34filtro.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN34filtro.Items.AddRange(New Object() {"Off", "Low", "Medium", "High"})
+        Me.cmbIN34filtro.Items.AddRange(New Object() {resources.GetString("cmbIN34filtro.Items"), resources.GetString("cmbIN34filtro.Items1"), resources.GetString("cmbIN34filtro.Items2"), resources.GetString("cmbIN34filtro.Items3")})
         Me.cmbIN34filtro.Location = New System.Drawing.Point(130, 237)
         Me.cmbIN34filtro.Size = New System.Drawing.Size(150, 21)
         '
@@ -877,12 +878,12 @@ Partial Class Procedura_guidata
         '
         Me.Label72.AutoSize = True
         Me.Label72.Location = New System.Drawing.Point(10, 25)
-        Me.Label72.Text = "Type"
+        resources.ApplyResources(Me.Label72, "Label72")
         '
         'cmbIN5tipo
         '
         Me.cmbIN5tipo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN5tipo.Items.AddRange(New Object() {"Off", "K", "J", "T", "E", "N", "R", "S", "B"})
+        Me.cmbIN5tipo.Items.AddRange(New Object() {resources.GetString("cmbIN5tipo.Items"), "K", "J", "T", "E", "N", "R", "S", "B"})
         Me.cmbIN5tipo.Location = New System.Drawing.Point(110, 22)
         Me.cmbIN5tipo.Size = New System.Drawing.Size(150, 21)
         '
@@ -890,12 +891,12 @@ Partial Class Procedura_guidata
         '
         Me.lblIN5descr.AutoSize = True
         Me.lblIN5descr.Location = New System.Drawing.Point(10, 55)
-        Me.lblIN5descr.Text = "On fault"
+        resources.ApplyResources(Me.lblIN5descr, "lblIN5descr")
         '
         'cmbIN5fault
         '
         Me.cmbIN5fault.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN5fault.Items.AddRange(New Object() {"Fixed value", "Last value"})
+        Me.cmbIN5fault.Items.AddRange(New Object() {resources.GetString("cmbIN5fault.Items"), resources.GetString("cmbIN5fault.Items1")})
         Me.cmbIN5fault.Location = New System.Drawing.Point(110, 52)
         Me.cmbIN5fault.Size = New System.Drawing.Size(150, 21)
         '
@@ -903,7 +904,7 @@ Partial Class Procedura_guidata
         '
         Me.lblIN5descrFault.AutoSize = True
         Me.lblIN5descrFault.Location = New System.Drawing.Point(10, 85)
-        Me.lblIN5descrFault.Text = "Fault value"
+        resources.ApplyResources(Me.lblIN5descrFault, "lblIN5descrFault")
         '
         'numIN5fault
         '
@@ -936,12 +937,12 @@ Partial Class Procedura_guidata
         '
         Me.Label40.AutoSize = True
         Me.Label40.Location = New System.Drawing.Point(10, 25)
-        Me.Label40.Text = "Type"
+        resources.ApplyResources(Me.Label40, "Label40")
         '
         'cmbIN6tipo
         '
         Me.cmbIN6tipo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN6tipo.Items.AddRange(New Object() {"Off", "K", "J", "T", "E", "N", "R", "S", "B"})
+        Me.cmbIN6tipo.Items.AddRange(New Object() {resources.GetString("cmbIN6tipo.Items"), "K", "J", "T", "E", "N", "R", "S", "B"})
         Me.cmbIN6tipo.Location = New System.Drawing.Point(110, 22)
         Me.cmbIN6tipo.Size = New System.Drawing.Size(150, 21)
         '
@@ -949,12 +950,12 @@ Partial Class Procedura_guidata
         '
         Me.lblIN6descr.AutoSize = True
         Me.lblIN6descr.Location = New System.Drawing.Point(10, 55)
-        Me.lblIN6descr.Text = "On fault"
+        resources.ApplyResources(Me.lblIN6descr, "lblIN6descr")
         '
         'cmbIN6fault
         '
         Me.cmbIN6fault.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN6fault.Items.AddRange(New Object() {"Fixed value", "Last value"})
+        Me.cmbIN6fault.Items.AddRange(New Object() {resources.GetString("cmbIN6fault.Items"), resources.GetString("cmbIN6fault.Items1")})
         Me.cmbIN6fault.Location = New System.Drawing.Point(110, 52)
         Me.cmbIN6fault.Size = New System.Drawing.Size(150, 21)
         '
@@ -962,7 +963,7 @@ Partial Class Procedura_guidata
         '
         Me.lblIN6descrFault.AutoSize = True
         Me.lblIN6descrFault.Location = New System.Drawing.Point(10, 85)
-        Me.lblIN6descrFault.Text = "Fault value"
+        resources.ApplyResources(Me.lblIN6descrFault, "lblIN6descrFault")
         '
         'numIN6fault
         '
@@ -982,7 +983,7 @@ Partial Class Procedura_guidata
         '
         Me.Label63.AutoSize = True
         Me.Label63.Location = New System.Drawing.Point(20, 150)
-        Me.Label63.Text = "Unit"
+        resources.ApplyResources(Me.Label63, "Label63")
         '
         'cmbIN56unit
         '
@@ -995,12 +996,12 @@ Partial Class Procedura_guidata
         '
         Me.Label71.AutoSize = True
         Me.Label71.Location = New System.Drawing.Point(20, 180)
-        Me.Label71.Text = "Cold junction"
+        resources.ApplyResources(Me.Label71, "Label71")
         '
         'cmbIN56giunto
         '
         Me.cmbIN56giunto.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN56giunto.Items.AddRange(New Object() {"Internal", "External"})
+        Me.cmbIN56giunto.Items.AddRange(New Object() {resources.GetString("cmbIN56giunto.Items"), resources.GetString("cmbIN56giunto.Items1")})
         Me.cmbIN56giunto.Location = New System.Drawing.Point(130, 177)
         Me.cmbIN56giunto.Size = New System.Drawing.Size(150, 21)
         '
@@ -1008,7 +1009,7 @@ Partial Class Procedura_guidata
         '
         Me.Label117.AutoSize = True
         Me.Label117.Location = New System.Drawing.Point(20, 210)
-        Me.Label117.Text = "Rejection"
+        resources.ApplyResources(Me.Label117, "Label117")
         '
         'cmbIN56rej
         '
@@ -1021,12 +1022,12 @@ Partial Class Procedura_guidata
         '
         Me.Label121.AutoSize = True
         Me.Label121.Location = New System.Drawing.Point(20, 240)
-        Me.Label121.Text = "Filter"
+        resources.ApplyResources(Me.Label121, "Label121")
         '
         'cmbIN56filtro
         '
         Me.cmbIN56filtro.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN56filtro.Items.AddRange(New Object() {"Off", "Low", "Medium", "High"})
+        Me.cmbIN56filtro.Items.AddRange(New Object() {resources.GetString("cmbIN56filtro.Items"), resources.GetString("cmbIN56filtro.Items1"), resources.GetString("cmbIN56filtro.Items2"), resources.GetString("cmbIN56filtro.Items3")})
         Me.cmbIN56filtro.Location = New System.Drawing.Point(130, 237)
         Me.cmbIN56filtro.Size = New System.Drawing.Size(150, 21)
         '
@@ -1065,19 +1066,19 @@ Partial Class Procedura_guidata
         '
         Me.Btn_InviaCfg.Location = New System.Drawing.Point(20, 20)
         Me.Btn_InviaCfg.Size = New System.Drawing.Size(200, 30)
-        Me.Btn_InviaCfg.Text = "Send to instrument"
+        resources.ApplyResources(Me.Btn_InviaCfg, "Btn_InviaCfg")
         '
         'btnSaveCfgFile
         '
         Me.btnSaveCfgFile.Location = New System.Drawing.Point(20, 60)
         Me.btnSaveCfgFile.Size = New System.Drawing.Size(200, 30)
-        Me.btnSaveCfgFile.Text = "Save to file"
+        resources.ApplyResources(Me.btnSaveCfgFile, "btnSaveCfgFile")
         '
         'ButtonTornaMenuCfg
         '
         Me.ButtonTornaMenuCfg.Location = New System.Drawing.Point(20, 100)
         Me.ButtonTornaMenuCfg.Size = New System.Drawing.Size(200, 30)
-        Me.ButtonTornaMenuCfg.Text = "Back to menu"
+        resources.ApplyResources(Me.ButtonTornaMenuCfg, "ButtonTornaMenuCfg")
         '
         'pBar1
         '
@@ -1089,13 +1090,13 @@ Partial Class Procedura_guidata
         '
         Me.LabelBaud.AutoSize = True
         Me.LabelBaud.Location = New System.Drawing.Point(20, 180)
-        Me.LabelBaud.Text = "Baud rate: set by this configuration"
+        resources.ApplyResources(Me.LabelBaud, "LabelBaud")
         '
         'LabelAddr
         '
         Me.LabelAddr.AutoSize = True
         Me.LabelAddr.Location = New System.Drawing.Point(20, 205)
-        Me.LabelAddr.Text = "Address: set by this configuration"
+        resources.ApplyResources(Me.LabelAddr, "LabelAddr")
         '
         'picSwitchAddr1
         '
@@ -1229,19 +1230,19 @@ Partial Class Procedura_guidata
         '
         Me.btnNuovaCfg.Location = New System.Drawing.Point(20, 20)
         Me.btnNuovaCfg.Size = New System.Drawing.Size(200, 30)
-        Me.btnNuovaCfg.Text = "New configuration"
+        resources.ApplyResources(Me.btnNuovaCfg, "btnNuovaCfg")
         '
         'btnModCfg
         '
         Me.btnModCfg.Location = New System.Drawing.Point(20, 60)
         Me.btnModCfg.Size = New System.Drawing.Size(200, 30)
-        Me.btnModCfg.Text = "Modify configuration"
+        resources.ApplyResources(Me.btnModCfg, "btnModCfg")
         '
         'btnTestCfg
         '
         Me.btnTestCfg.Location = New System.Drawing.Point(20, 100)
         Me.btnTestCfg.Size = New System.Drawing.Size(200, 30)
-        Me.btnTestCfg.Text = "Test configuration"
+        resources.ApplyResources(Me.btnTestCfg, "btnTestCfg")
         '
         'TabPage28
         '
@@ -1255,13 +1256,13 @@ Partial Class Procedura_guidata
         '
         Me.btnLoadFile.Location = New System.Drawing.Point(20, 20)
         Me.btnLoadFile.Size = New System.Drawing.Size(200, 30)
-        Me.btnLoadFile.Text = "Load from file"
+        resources.ApplyResources(Me.btnLoadFile, "btnLoadFile")
         '
         'btnLoadStrum
         '
         Me.btnLoadStrum.Location = New System.Drawing.Point(20, 60)
         Me.btnLoadStrum.Size = New System.Drawing.Size(200, 30)
-        Me.btnLoadStrum.Text = "Load from instrument"
+        resources.ApplyResources(Me.btnLoadStrum, "btnLoadStrum")
         '
         'pBar2
         '
@@ -1282,19 +1283,19 @@ Partial Class Procedura_guidata
         '
         Me.btnSendStrum.Location = New System.Drawing.Point(20, 20)
         Me.btnSendStrum.Size = New System.Drawing.Size(200, 30)
-        Me.btnSendStrum.Text = "Send to instrument"
+        resources.ApplyResources(Me.btnSendStrum, "btnSendStrum")
         '
         'btnChangeCfg
         '
         Me.btnChangeCfg.Location = New System.Drawing.Point(20, 60)
         Me.btnChangeCfg.Size = New System.Drawing.Size(200, 30)
-        Me.btnChangeCfg.Text = "Change configuration"
+        resources.ApplyResources(Me.btnChangeCfg, "btnChangeCfg")
         '
         'btnSendMultipleStrum
         '
         Me.btnSendMultipleStrum.Location = New System.Drawing.Point(20, 100)
         Me.btnSendMultipleStrum.Size = New System.Drawing.Size(200, 30)
-        Me.btnSendMultipleStrum.Text = "Send to several instruments"
+        resources.ApplyResources(Me.btnSendMultipleStrum, "btnSendMultipleStrum")
         '
         'pBar3
         '
@@ -1355,7 +1356,7 @@ Partial Class Procedura_guidata
         '
         Me.Label16.AutoSize = True
         Me.Label16.Location = New System.Drawing.Point(270, 5)
-        Me.Label16.Text = "Fault"
+        resources.ApplyResources(Me.Label16, "Label16")
         '
         'Label14
         '
@@ -1601,7 +1602,7 @@ Partial Class Procedura_guidata
         '
         Me.Label47.AutoSize = True
         Me.Label47.Location = New System.Drawing.Point(10, 255)
-        Me.Label47.Text = "Internal error"
+        resources.ApplyResources(Me.Label47, "Label47")
         '
         'pbErrInt
         '
@@ -1631,25 +1632,25 @@ Partial Class Procedura_guidata
         '
         Me.Label109.AutoSize = True
         Me.Label109.Location = New System.Drawing.Point(20, 23)
-        Me.Label109.Text = "Port"
+        resources.ApplyResources(Me.Label109, "Label109")
         '
         'Label110
         '
         Me.Label110.AutoSize = True
         Me.Label110.Location = New System.Drawing.Point(20, 53)
-        Me.Label110.Text = "Baud rate"
+        resources.ApplyResources(Me.Label110, "Label110")
         '
         'Label111
         '
         Me.Label111.AutoSize = True
         Me.Label111.Location = New System.Drawing.Point(20, 83)
-        Me.Label111.Text = "Parity"
+        resources.ApplyResources(Me.Label111, "Label111")
         '
         'Label112
         '
         Me.Label112.AutoSize = True
         Me.Label112.Location = New System.Drawing.Point(20, 113)
-        Me.Label112.Text = "Address"
+        resources.ApplyResources(Me.Label112, "Label112")
         '
         'cmbModbusCom
         '
@@ -1668,7 +1669,7 @@ Partial Class Procedura_guidata
         'cmbModbusParity
         '
         Me.cmbModbusParity.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbModbusParity.Items.AddRange(New Object() {"None", "Odd", "Even"})
+        Me.cmbModbusParity.Items.AddRange(New Object() {resources.GetString("cmbModbusParity.Items"), resources.GetString("cmbModbusParity.Items1"), resources.GetString("cmbModbusParity.Items2")})
         Me.cmbModbusParity.Location = New System.Drawing.Point(130, 80)
         Me.cmbModbusParity.Size = New System.Drawing.Size(150, 21)
         '
@@ -1692,7 +1693,7 @@ Partial Class Procedura_guidata
         '
         Me.Label148.AutoSize = True
         Me.Label148.Location = New System.Drawing.Point(20, 23)
-        Me.Label148.Text = "Protocol"
+        resources.ApplyResources(Me.Label148, "Label148")
         '
         'cmbMBon
         '
@@ -1715,7 +1716,7 @@ Partial Class Procedura_guidata
         '
         Me.Label139.AutoSize = True
         Me.Label139.Location = New System.Drawing.Point(10, 28)
-        Me.Label139.Text = "New address"
+        resources.ApplyResources(Me.Label139, "Label139")
         '
         'NumericUpDownModbusNewAddr
         '
@@ -1729,7 +1730,7 @@ Partial Class Procedura_guidata
         '
         Me.Label138.AutoSize = True
         Me.Label138.Location = New System.Drawing.Point(10, 58)
-        Me.Label138.Text = "New baud rate"
+        resources.ApplyResources(Me.Label138, "Label138")
         '
         'ComboBoxNewBaud
         '
@@ -1770,12 +1771,12 @@ Partial Class Procedura_guidata
         '
         Me.Label83.AutoSize = True
         Me.Label83.Location = New System.Drawing.Point(10, 25)
-        Me.Label83.Text = "Type"
+        resources.ApplyResources(Me.Label83, "Label83")
         '
         'cmbIN7tipo
         '
         Me.cmbIN7tipo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN7tipo.Items.AddRange(New Object() {"Off", "K", "J", "T", "E", "N", "R", "S", "B"})
+        Me.cmbIN7tipo.Items.AddRange(New Object() {resources.GetString("cmbIN7tipo.Items"), "K", "J", "T", "E", "N", "R", "S", "B"})
         Me.cmbIN7tipo.Location = New System.Drawing.Point(110, 22)
         Me.cmbIN7tipo.Size = New System.Drawing.Size(150, 21)
         '
@@ -1783,12 +1784,12 @@ Partial Class Procedura_guidata
         '
         Me.lblIN7descr.AutoSize = True
         Me.lblIN7descr.Location = New System.Drawing.Point(10, 55)
-        Me.lblIN7descr.Text = "On fault"
+        resources.ApplyResources(Me.lblIN7descr, "lblIN7descr")
         '
         'cmbIN7fault
         '
         Me.cmbIN7fault.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN7fault.Items.AddRange(New Object() {"Fixed value", "Last value"})
+        Me.cmbIN7fault.Items.AddRange(New Object() {resources.GetString("cmbIN7fault.Items"), resources.GetString("cmbIN7fault.Items1")})
         Me.cmbIN7fault.Location = New System.Drawing.Point(110, 52)
         Me.cmbIN7fault.Size = New System.Drawing.Size(150, 21)
         '
@@ -1796,7 +1797,7 @@ Partial Class Procedura_guidata
         '
         Me.lblIN7descrFault.AutoSize = True
         Me.lblIN7descrFault.Location = New System.Drawing.Point(10, 85)
-        Me.lblIN7descrFault.Text = "Fault value"
+        resources.ApplyResources(Me.lblIN7descrFault, "lblIN7descrFault")
         '
         'numIN7fault
         '
@@ -1829,12 +1830,12 @@ Partial Class Procedura_guidata
         '
         Me.Label75.AutoSize = True
         Me.Label75.Location = New System.Drawing.Point(10, 25)
-        Me.Label75.Text = "Type"
+        resources.ApplyResources(Me.Label75, "Label75")
         '
         'cmbIN8tipo
         '
         Me.cmbIN8tipo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN8tipo.Items.AddRange(New Object() {"Off", "K", "J", "T", "E", "N", "R", "S", "B"})
+        Me.cmbIN8tipo.Items.AddRange(New Object() {resources.GetString("cmbIN8tipo.Items"), "K", "J", "T", "E", "N", "R", "S", "B"})
         Me.cmbIN8tipo.Location = New System.Drawing.Point(110, 22)
         Me.cmbIN8tipo.Size = New System.Drawing.Size(150, 21)
         '
@@ -1842,12 +1843,12 @@ Partial Class Procedura_guidata
         '
         Me.lblIN8descr.AutoSize = True
         Me.lblIN8descr.Location = New System.Drawing.Point(10, 55)
-        Me.lblIN8descr.Text = "On fault"
+        resources.ApplyResources(Me.lblIN8descr, "lblIN8descr")
         '
         'cmbIN8fault
         '
         Me.cmbIN8fault.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN8fault.Items.AddRange(New Object() {"Fixed value", "Last value"})
+        Me.cmbIN8fault.Items.AddRange(New Object() {resources.GetString("cmbIN8fault.Items"), resources.GetString("cmbIN8fault.Items1")})
         Me.cmbIN8fault.Location = New System.Drawing.Point(110, 52)
         Me.cmbIN8fault.Size = New System.Drawing.Size(150, 21)
         '
@@ -1855,7 +1856,7 @@ Partial Class Procedura_guidata
         '
         Me.lblIN8descrFault.AutoSize = True
         Me.lblIN8descrFault.Location = New System.Drawing.Point(10, 85)
-        Me.lblIN8descrFault.Text = "Fault value"
+        resources.ApplyResources(Me.lblIN8descrFault, "lblIN8descrFault")
         '
         'numIN8fault
         '
@@ -1875,7 +1876,7 @@ Partial Class Procedura_guidata
         '
         Me.Label81.AutoSize = True
         Me.Label81.Location = New System.Drawing.Point(20, 150)
-        Me.Label81.Text = "Unit"
+        resources.ApplyResources(Me.Label81, "Label81")
         '
         'cmbIN78unit
         '
@@ -1888,12 +1889,12 @@ Partial Class Procedura_guidata
         '
         Me.Label82.AutoSize = True
         Me.Label82.Location = New System.Drawing.Point(20, 180)
-        Me.Label82.Text = "Cold junction"
+        resources.ApplyResources(Me.Label82, "Label82")
         '
         'cmbIN78giunto
         '
         Me.cmbIN78giunto.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN78giunto.Items.AddRange(New Object() {"Internal", "External"})
+        Me.cmbIN78giunto.Items.AddRange(New Object() {resources.GetString("cmbIN78giunto.Items"), resources.GetString("cmbIN78giunto.Items1")})
         Me.cmbIN78giunto.Location = New System.Drawing.Point(130, 177)
         Me.cmbIN78giunto.Size = New System.Drawing.Size(150, 21)
         '
@@ -1901,7 +1902,7 @@ Partial Class Procedura_guidata
         '
         Me.Label161.AutoSize = True
         Me.Label161.Location = New System.Drawing.Point(20, 210)
-        Me.Label161.Text = "Rejection"
+        resources.ApplyResources(Me.Label161, "Label161")
         '
         'cmbIN78rej
         '
@@ -1914,12 +1915,12 @@ Partial Class Procedura_guidata
         '
         Me.Label165.AutoSize = True
         Me.Label165.Location = New System.Drawing.Point(20, 240)
-        Me.Label165.Text = "Filter"
+        resources.ApplyResources(Me.Label165, "Label165")
         '
         'cmbIN78filtro
         '
         Me.cmbIN78filtro.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbIN78filtro.Items.AddRange(New Object() {"Off", "Low", "Medium", "High"})
+        Me.cmbIN78filtro.Items.AddRange(New Object() {resources.GetString("cmbIN78filtro.Items"), resources.GetString("cmbIN78filtro.Items1"), resources.GetString("cmbIN78filtro.Items2"), resources.GetString("cmbIN78filtro.Items3")})
         Me.cmbIN78filtro.Location = New System.Drawing.Point(130, 237)
         Me.cmbIN78filtro.Size = New System.Drawing.Size(150, 21)
         '
@@ -1951,7 +1952,7 @@ Partial Class Procedura_guidata
         '
         Me.Label179.AutoSize = True
         Me.Label179.Location = New System.Drawing.Point(20, 23)
-        Me.Label179.Text = "Address to send to"
+        resources.ApplyResources(Me.Label179, "Label179")
         '
         'numAddrSendMult
         '
@@ -1965,7 +1966,7 @@ Partial Class Procedura_guidata
         '
         Me.btn_sendClone.Location = New System.Drawing.Point(20, 60)
         Me.btn_sendClone.Size = New System.Drawing.Size(100, 30)
-        Me.btn_sendClone.Text = "Send"
+        resources.ApplyResources(Me.btn_sendClone, "btn_sendClone")
         '
         'pBarMult
         '
@@ -1977,25 +1978,25 @@ Partial Class Procedura_guidata
         '
         Me.btnIndietro.Location = New System.Drawing.Point(12, 433)
         Me.btnIndietro.Size = New System.Drawing.Size(75, 25)
-        Me.btnIndietro.Text = "< Back"
+        resources.ApplyResources(Me.btnIndietro, "btnIndietro")
         '
         'btnAvanti
         '
         Me.btnAvanti.Location = New System.Drawing.Point(93, 433)
         Me.btnAvanti.Size = New System.Drawing.Size(75, 25)
-        Me.btnAvanti.Text = "Next >"
+        resources.ApplyResources(Me.btnAvanti, "btnAvanti")
         '
         'ButtonHome
         '
         Me.ButtonHome.Location = New System.Drawing.Point(174, 433)
         Me.ButtonHome.Size = New System.Drawing.Size(75, 25)
-        Me.ButtonHome.Text = "Home"
+        resources.ApplyResources(Me.ButtonHome, "ButtonHome")
         '
         'btnHelp
         '
         Me.btnHelp.Location = New System.Drawing.Point(255, 433)
         Me.btnHelp.Size = New System.Drawing.Size(75, 25)
-        Me.btnHelp.Text = "Help"
+        resources.ApplyResources(Me.btnHelp, "btnHelp")
         '
         'txtStato
         '

@@ -40,7 +40,7 @@ Public Class frmSelezioneLinguaggio
         Me.btnAnnulla.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.btnAnnulla.Location = New System.Drawing.Point(137, 45)
         Me.btnAnnulla.Size = New System.Drawing.Size(75, 25)
-        Me.btnAnnulla.Text = "Cancel"
+        Me.btnAnnulla.Text = My.Resources.Annulla
         '
         'frmSelezioneLinguaggio
         '
@@ -55,7 +55,7 @@ Public Class frmSelezioneLinguaggio
         Me.MinimizeBox = False
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "Language"
+        Me.Text = My.Resources.Lingua
         Me.ResumeLayout(False)
     End Sub
 

@@ -36,7 +36,7 @@ Public Class frmVisualizzaMessaggio
         Me.btnAnnulla.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.btnAnnulla.Location = New System.Drawing.Point(297, 124)
         Me.btnAnnulla.Size = New System.Drawing.Size(75, 25)
-        Me.btnAnnulla.Text = "Cancel"
+        Me.btnAnnulla.Text = My.Resources.Annulla
         Me.btnAnnulla.Visible = (mode = 2)
         '
         'frmVisualizzaMessaggio

@@ -30,6 +30,12 @@ Namespace My.Resources
             End Get
         End Property
 
+        Friend ReadOnly Property Annulla() As String
+            Get
+                Return GetString("Annulla")
+            End Get
+        End Property
+
         Friend ReadOnly Property CambioParModbus() As String
             Get
                 Return GetString("CambioParModbus")
@@ -75,6 +81,12 @@ Namespace My.Resources
         Friend ReadOnly Property HelpFile() As String
             Get
                 Return GetString("HelpFile")
+            End Get
+        End Property
+
+        Friend ReadOnly Property Lingua() As String
+            Get
+                Return GetString("Lingua")
             End Get
         End Property
 

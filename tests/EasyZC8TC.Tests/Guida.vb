@@ -21,8 +21,9 @@ Module Guida
         Return Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Dratefen", "EAsy_ZC_8TC", "EAsy_ZC_8TC.ini")
     End Function
 
-    Function Apri() As Procedura_guidata
-        If File.Exists(Ini()) Then File.Delete(Ini())
+    ''' <summary>Starts the wizard, with a new ini unless nuovoIni is False.</summary>
+    Function Apri(Optional ByVal nuovoIni As Boolean = True) As Procedura_guidata
+        If nuovoIni AndAlso File.Exists(Ini()) Then File.Delete(Ini())
         Messaggi.Clear()
         Annulla = False
         FileScelto = Nothing

@@ -275,6 +275,20 @@ Public Class WizardTests
         Assert.Equal("it", Controlli.clsINI.INI_LEGGI(Ini(), "GENERAL", "LANGUAGE", ""))
         Assert.Equal({R.avvertimentoRestart}, Messaggi)
         Chiudi(f)
+
+        ' started again under the saved language
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Dim culturaUI = Threading.Thread.CurrentThread.CurrentUICulture
+        Try
+            f = Apri(False)
+            Assert.Equal("Avanti >", f.btnAvanti.Text)
+            Assert.Equal("Valore fisso", f.cmbIN1fault.Items(0))
+            Chiudi(f)
+            Assert.Equal({"Chiudere il programma?"}, Messaggi)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+            Threading.Thread.CurrentThread.CurrentUICulture = culturaUI
+        End Try
     End Sub
 
     <Fact>
