@@ -159,74 +159,76 @@ Partial Public Class Procedura_guidata
     End Sub
 
     Private Sub loadCfgFromFile(ByRef f As String)
-        ' enChange stays False until every value has loaded. If any read throws, the method leaves
-        ' early and the flag stays False. Controls decoded before the failure keep their new
-        ' values.
+        ' enChange stays False while the values load, and is True again after, even if a read
+        ' throws. Controls decoded before a failure keep their new values.
         enChange = False
 
 
-        ' The Modbus settings load first, so a bad value there leaves all channel settings
-        ' untouched.
-        decodeCmb(cmbMBon, INI_LEGGI(f, sezMain, keyModConfiguration, ""))
-        ' Setting Value outside the control's Minimum..Maximum throws ArgumentOutOfRangeException.
-        NumericUpDownModbusNewAddr.Value = CDec(INI_LEGGI(f, sezMain, keyModAddr, ""))
-        decodeCmb(ComboBoxNewBaud, INI_LEGGI(f, sezMain, keyModBaud, ""))
+        Try
+            ' The Modbus settings load first, so a bad value there leaves all channel settings
+            ' untouched.
+            decodeCmb(cmbMBon, INI_LEGGI(f, sezMain, keyModConfiguration, ""))
+            ' Setting Value outside the control's Minimum..Maximum throws ArgumentOutOfRangeException.
+            NumericUpDownModbusNewAddr.Value = CDec(INI_LEGGI(f, sezMain, keyModAddr, ""))
+            decodeCmb(ComboBoxNewBaud, INI_LEGGI(f, sezMain, keyModBaud, ""))
 
-        'carica cfg
-        decodeCmb(cmbIN12unit, INI_LEGGI(f, sezMain, KeyIn12Unit, ""))
-        decodeCmb(cmbIN12giunto, INI_LEGGI(f, sezMain, KeyIn12Giunto, ""))
-        decodeCmb(cmbIN12rej, INI_LEGGI(f, sezMain, KeyIn12Rej, ""))
-        decodeCmb(cmbIN12filtro, INI_LEGGI(f, sezMain, KeyIn12filter, ""))
-        decodeCmb(cmbIN1tipo, INI_LEGGI(f, sezMain, KeyIn1mode, ""))
-        decodeCmb(cmbIN1fault, INI_LEGGI(f, sezMain, KeyIn1faultMode, ""))
-        ' inVfault indices 0..7 hold channels 1..8, so the array must have at least eight elements
-        ' before loading.
-        inVfault(0) = CDbl(INI_LEGGI(f, sezMain, KeyIn1faultValue, ""))
-        decodeCmb(cmbIN2tipo, INI_LEGGI(f, sezMain, KeyIn2mode, ""))
-        decodeCmb(cmbIN2fault, INI_LEGGI(f, sezMain, KeyIn2faultMode, ""))
-        inVfault(1) = CDbl(INI_LEGGI(f, sezMain, KeyIn2faultValue, ""))
+            'carica cfg
+            decodeCmb(cmbIN12unit, INI_LEGGI(f, sezMain, KeyIn12Unit, ""))
+            decodeCmb(cmbIN12giunto, INI_LEGGI(f, sezMain, KeyIn12Giunto, ""))
+            decodeCmb(cmbIN12rej, INI_LEGGI(f, sezMain, KeyIn12Rej, ""))
+            decodeCmb(cmbIN12filtro, INI_LEGGI(f, sezMain, KeyIn12filter, ""))
+            decodeCmb(cmbIN1tipo, INI_LEGGI(f, sezMain, KeyIn1mode, ""))
+            decodeCmb(cmbIN1fault, INI_LEGGI(f, sezMain, KeyIn1faultMode, ""))
+            ' inVfault indices 0..7 hold channels 1..8, so the array must have at least eight elements
+            ' before loading.
+            inVfault(0) = CDbl(INI_LEGGI(f, sezMain, KeyIn1faultValue, ""))
+            decodeCmb(cmbIN2tipo, INI_LEGGI(f, sezMain, KeyIn2mode, ""))
+            decodeCmb(cmbIN2fault, INI_LEGGI(f, sezMain, KeyIn2faultMode, ""))
+            inVfault(1) = CDbl(INI_LEGGI(f, sezMain, KeyIn2faultValue, ""))
 
-        decodeCmb(cmbIN34unit, INI_LEGGI(f, sezMain, KeyIn34Unit, ""))
-        decodeCmb(cmbIN34giunto, INI_LEGGI(f, sezMain, KeyIn34Giunto, ""))
-        decodeCmb(cmbIN34rej, INI_LEGGI(f, sezMain, KeyIn34Rej, ""))
-        decodeCmb(cmbIN34filtro, INI_LEGGI(f, sezMain, KeyIn34filter, ""))
-        decodeCmb(cmbIN3tipo, INI_LEGGI(f, sezMain, KeyIn3mode, ""))
-        decodeCmb(cmbIN3fault, INI_LEGGI(f, sezMain, KeyIn3faultMode, ""))
-        inVfault(2) = CDbl(INI_LEGGI(f, sezMain, KeyIn3faultValue, ""))
-        decodeCmb(cmbIN4tipo, INI_LEGGI(f, sezMain, KeyIn4mode, ""))
-        decodeCmb(cmbIN4fault, INI_LEGGI(f, sezMain, KeyIn4faultMode, ""))
-        inVfault(3) = CDbl(INI_LEGGI(f, sezMain, KeyIn4faultValue, ""))
+            decodeCmb(cmbIN34unit, INI_LEGGI(f, sezMain, KeyIn34Unit, ""))
+            decodeCmb(cmbIN34giunto, INI_LEGGI(f, sezMain, KeyIn34Giunto, ""))
+            decodeCmb(cmbIN34rej, INI_LEGGI(f, sezMain, KeyIn34Rej, ""))
+            decodeCmb(cmbIN34filtro, INI_LEGGI(f, sezMain, KeyIn34filter, ""))
+            decodeCmb(cmbIN3tipo, INI_LEGGI(f, sezMain, KeyIn3mode, ""))
+            decodeCmb(cmbIN3fault, INI_LEGGI(f, sezMain, KeyIn3faultMode, ""))
+            inVfault(2) = CDbl(INI_LEGGI(f, sezMain, KeyIn3faultValue, ""))
+            decodeCmb(cmbIN4tipo, INI_LEGGI(f, sezMain, KeyIn4mode, ""))
+            decodeCmb(cmbIN4fault, INI_LEGGI(f, sezMain, KeyIn4faultMode, ""))
+            inVfault(3) = CDbl(INI_LEGGI(f, sezMain, KeyIn4faultValue, ""))
 
-        decodeCmb(cmbIN56unit, INI_LEGGI(f, sezMain, KeyIn56Unit, ""))
-        decodeCmb(cmbIN56giunto, INI_LEGGI(f, sezMain, KeyIn56Giunto, ""))
-        decodeCmb(cmbIN56rej, INI_LEGGI(f, sezMain, KeyIn56Rej, ""))
-        decodeCmb(cmbIN56filtro, INI_LEGGI(f, sezMain, KeyIn56filter, ""))
-        decodeCmb(cmbIN5tipo, INI_LEGGI(f, sezMain, KeyIn5mode, ""))
-        decodeCmb(cmbIN5fault, INI_LEGGI(f, sezMain, KeyIn5faultMode, ""))
-        inVfault(4) = CDbl(INI_LEGGI(f, sezMain, KeyIn5faultValue, ""))
-        decodeCmb(cmbIN6tipo, INI_LEGGI(f, sezMain, KeyIn6mode, ""))
-        decodeCmb(cmbIN6fault, INI_LEGGI(f, sezMain, KeyIn6faultMode, ""))
-        inVfault(5) = CDbl(INI_LEGGI(f, sezMain, KeyIn6faultValue, ""))
+            decodeCmb(cmbIN56unit, INI_LEGGI(f, sezMain, KeyIn56Unit, ""))
+            decodeCmb(cmbIN56giunto, INI_LEGGI(f, sezMain, KeyIn56Giunto, ""))
+            decodeCmb(cmbIN56rej, INI_LEGGI(f, sezMain, KeyIn56Rej, ""))
+            decodeCmb(cmbIN56filtro, INI_LEGGI(f, sezMain, KeyIn56filter, ""))
+            decodeCmb(cmbIN5tipo, INI_LEGGI(f, sezMain, KeyIn5mode, ""))
+            decodeCmb(cmbIN5fault, INI_LEGGI(f, sezMain, KeyIn5faultMode, ""))
+            inVfault(4) = CDbl(INI_LEGGI(f, sezMain, KeyIn5faultValue, ""))
+            decodeCmb(cmbIN6tipo, INI_LEGGI(f, sezMain, KeyIn6mode, ""))
+            decodeCmb(cmbIN6fault, INI_LEGGI(f, sezMain, KeyIn6faultMode, ""))
+            inVfault(5) = CDbl(INI_LEGGI(f, sezMain, KeyIn6faultValue, ""))
 
-        decodeCmb(cmbIN78unit, INI_LEGGI(f, sezMain, KeyIn78Unit, ""))
-        decodeCmb(cmbIN78giunto, INI_LEGGI(f, sezMain, KeyIn78Giunto, ""))
-        decodeCmb(cmbIN78rej, INI_LEGGI(f, sezMain, KeyIn78Rej, ""))
-        decodeCmb(cmbIN78filtro, INI_LEGGI(f, sezMain, KeyIn78filter, ""))
-        decodeCmb(cmbIN7tipo, INI_LEGGI(f, sezMain, KeyIn7mode, ""))
-        decodeCmb(cmbIN7fault, INI_LEGGI(f, sezMain, KeyIn7faultMode, ""))
-        inVfault(6) = CDbl(INI_LEGGI(f, sezMain, KeyIn7faultValue, ""))
-        decodeCmb(cmbIN8tipo, INI_LEGGI(f, sezMain, KeyIn8mode, ""))
-        decodeCmb(cmbIN8fault, INI_LEGGI(f, sezMain, KeyIn8faultMode, ""))
-        inVfault(7) = CDbl(INI_LEGGI(f, sezMain, KeyIn8faultValue, ""))
+            decodeCmb(cmbIN78unit, INI_LEGGI(f, sezMain, KeyIn78Unit, ""))
+            decodeCmb(cmbIN78giunto, INI_LEGGI(f, sezMain, KeyIn78Giunto, ""))
+            decodeCmb(cmbIN78rej, INI_LEGGI(f, sezMain, KeyIn78Rej, ""))
+            decodeCmb(cmbIN78filtro, INI_LEGGI(f, sezMain, KeyIn78filter, ""))
+            decodeCmb(cmbIN7tipo, INI_LEGGI(f, sezMain, KeyIn7mode, ""))
+            decodeCmb(cmbIN7fault, INI_LEGGI(f, sezMain, KeyIn7faultMode, ""))
+            inVfault(6) = CDbl(INI_LEGGI(f, sezMain, KeyIn7faultValue, ""))
+            decodeCmb(cmbIN8tipo, INI_LEGGI(f, sezMain, KeyIn8mode, ""))
+            decodeCmb(cmbIN8fault, INI_LEGGI(f, sezMain, KeyIn8faultMode, ""))
+            inVfault(7) = CDbl(INI_LEGGI(f, sezMain, KeyIn8faultValue, ""))
 
-        ' The fault-value boxes, which the sends read, take the loaded values within each pair's
-        ' unit limits.
-        setStato3()
-        setStato4()
-        setStato5()
-        setStato13()
+            ' The fault-value boxes, which the sends read, take the loaded values within each pair's
+            ' unit limits.
+            setStato3()
+            setStato4()
+            setStato5()
+            setStato13()
 
-        enChange = True
+        Finally
+            enChange = True
+        End Try
 
     End Sub
 

@@ -566,7 +566,7 @@ Partial Public Class Procedura_guidata
 
 
             '-----------------------------------
-            pBar1.Value = 36
+            pBar2.Value = 36
 
 
             'CONFIGURAZIONE INGRESSI
@@ -596,7 +596,7 @@ Partial Public Class Procedura_guidata
             cmbIN12rej.SelectedIndex = reply(4)
             cmbIN12filtro.SelectedIndex = reply(5)
 
-            pBar1.Value = 48
+            pBar2.Value = 48
 
             reply = New Integer(0) {}
             reply = mRtu.Read_Holding_Registers(409, 8) 'IN3-4
@@ -622,7 +622,7 @@ Partial Public Class Procedura_guidata
             cmbIN34rej.SelectedIndex = reply(4)
             cmbIN34filtro.SelectedIndex = reply(5)
 
-            pBar1.Value = 60
+            pBar2.Value = 60
 
             reply = New Integer(0) {}
 
@@ -649,7 +649,7 @@ Partial Public Class Procedura_guidata
             cmbIN12rej.SelectedIndex = reply(4)
             cmbIN12filtro.SelectedIndex = reply(5)
 
-            pBar1.Value = 72
+            pBar2.Value = 72
 
             reply = New Integer(0) {}
             reply = mRtu.Read_Holding_Registers(509, 8) 'IN5-6
@@ -675,7 +675,7 @@ Partial Public Class Procedura_guidata
             cmbIN56rej.SelectedIndex = reply(4)
             cmbIN56filtro.SelectedIndex = reply(5)
 
-            pBar1.Value = 84
+            pBar2.Value = 84
 
             reply = New Integer(0) {}
             reply = mRtu.Read_Holding_Registers(309, 8)
@@ -701,7 +701,7 @@ Partial Public Class Procedura_guidata
             cmbIN12rej.SelectedIndex = reply(4)
             cmbIN12filtro.SelectedIndex = reply(5)
 
-            pBar1.Value = 95
+            pBar2.Value = 95
 
             reply = New Integer(0) {}
             reply = mRtu.Read_Holding_Registers(609, 8) 'IN7-8

@@ -249,7 +249,7 @@ Partial Public Class Procedura_guidata
                 Me.lblTestIN6.Enabled = False
                 Me.pbIN6fault.Enabled = False
             End If
-            txtTestIN6inizioScala.Text = cmbIN5tipo.Items(rx_values(7) + 1)
+            txtTestIN6inizioScala.Text = cmbIN6tipo.Items(rx_values(7) + 1)
             If rx_values(2) Then
                 rx_Voltage(2) = True
                 lblTestIN5.Text = "mV"
@@ -490,11 +490,12 @@ Partial Public Class Procedura_guidata
     Private Sub checkVersione()
         Dim ver As Version = Nothing
         Dim url As String = ""
+        Dim reader As XmlTextReader = Nothing
         Try
             ' The feed location comes from the ini file. If the key is empty or the source can't
             ' be reached, the reader throws and the error message below is shown.
             Dim xmlurl As String = INI_LEGGI(inifile, sezGenerale, keyUpdate, "")
-            Dim reader As XmlTextReader = New XmlTextReader(xmlurl)
+            reader = New XmlTextReader(xmlurl)
             reader.DtdProcessing = DtdProcessing.Ignore
 
             reader.MoveToContent()
@@ -546,6 +547,7 @@ Partial Public Class Procedura_guidata
             End If
 
         Catch ex As Exception
+            If reader IsNot Nothing Then reader.Close()
             visualizzaMsgErrore(My.Resources.Aggiornamento, ex)
         End Try
     End Sub

@@ -33,15 +33,15 @@ Partial Public Class Procedura_guidata
             numIN1fault.Minimum = CDec(-3276.8)
             numIN1fault.Maximum = CDec(3276.7)
             numIN1fault.DecimalPlaces = 1
-            ' No conversion is made between units, so the stored number is shown as is. It must
-            ' already lie inside the limits just set. For example, 500.0 stored under °C is
-            ' outside the mV range of -327.68 to 327.67.
-            numIN1fault.Value = CDec(inVfault(0))
+            ' No conversion is made between units, so the stored number is shown as is, or at the
+            ' nearest of the limits just set. For example, 500.0 stored under °C shows as 327.67
+            ' in mV, and inVfault keeps 500.0.
+            numIN1fault.Value = Math.Min(Math.Max(CDec(inVfault(0)), numIN1fault.Minimum), numIN1fault.Maximum)
 
             numIN2fault.Minimum = CDec(-3276.8)
             numIN2fault.Maximum = CDec(3276.7)
             numIN2fault.DecimalPlaces = 1
-            numIN2fault.Value = CDec(inVfault(1))
+            numIN2fault.Value = Math.Min(Math.Max(CDec(inVfault(1)), numIN2fault.Minimum), numIN2fault.Maximum)
 
         Else
             'sono in millivolt
@@ -54,12 +54,12 @@ Partial Public Class Procedura_guidata
             numIN1fault.Minimum = CDec(-327.68)
             numIN1fault.Maximum = CDec(327.67)
             numIN1fault.DecimalPlaces = 2
-            numIN1fault.Value = CDec(inVfault(0))
+            numIN1fault.Value = Math.Min(Math.Max(CDec(inVfault(0)), numIN1fault.Minimum), numIN1fault.Maximum)
 
             numIN2fault.Minimum = CDec(-327.68)
             numIN2fault.Maximum = CDec(327.67)
             numIN2fault.DecimalPlaces = 2
-            numIN2fault.Value = CDec(inVfault(1))
+            numIN2fault.Value = Math.Min(Math.Max(CDec(inVfault(1)), numIN2fault.Minimum), numIN2fault.Maximum)
 
 
         End If
@@ -117,8 +117,6 @@ Partial Public Class Procedura_guidata
             End If
 
         End If
-        ' This is reached only if no assignment above threw. Otherwise enChange stays False and
-        ' every guarded handler of the form stays inactive.
         enChange = True
 
     End Sub
@@ -136,12 +134,12 @@ Partial Public Class Procedura_guidata
             numIN3fault.Minimum = CDec(-3276.7)
             numIN3fault.Maximum = CDec(3276.7)
             numIN3fault.DecimalPlaces = 1
-            numIN3fault.Value = CDec(inVfault(2))
+            numIN3fault.Value = Math.Min(Math.Max(CDec(inVfault(2)), numIN3fault.Minimum), numIN3fault.Maximum)
 
             numIN4fault.Minimum = CDec(-3276.7)
             numIN4fault.Maximum = CDec(3276.7)
             numIN4fault.DecimalPlaces = 1
-            numIN4fault.Value = CDec(inVfault(3))
+            numIN4fault.Value = Math.Min(Math.Max(CDec(inVfault(3)), numIN4fault.Minimum), numIN4fault.Maximum)
 
         Else
             'sono in millivolt
@@ -152,12 +150,12 @@ Partial Public Class Procedura_guidata
             numIN3fault.Minimum = CDec(-327.68)
             numIN3fault.Maximum = CDec(327.67)
             numIN3fault.DecimalPlaces = 2
-            numIN3fault.Value = CDec(inVfault(2))
+            numIN3fault.Value = Math.Min(Math.Max(CDec(inVfault(2)), numIN3fault.Minimum), numIN3fault.Maximum)
 
             numIN4fault.Minimum = CDec(-327.68)
             numIN4fault.Maximum = CDec(327.67)
             numIN4fault.DecimalPlaces = 2
-            numIN4fault.Value = CDec(inVfault(3))
+            numIN4fault.Value = Math.Min(Math.Max(CDec(inVfault(3)), numIN4fault.Minimum), numIN4fault.Maximum)
 
         End If
 
@@ -227,12 +225,12 @@ Partial Public Class Procedura_guidata
             numIN5fault.Minimum = CDec(-3276.7)
             numIN5fault.Maximum = CDec(3276.7)
             numIN5fault.DecimalPlaces = 1
-            numIN5fault.Value = CDec(inVfault(4))
+            numIN5fault.Value = Math.Min(Math.Max(CDec(inVfault(4)), numIN5fault.Minimum), numIN5fault.Maximum)
 
             numIN6fault.Minimum = CDec(-3276.7)
             numIN6fault.Maximum = CDec(3276.7)
             numIN6fault.DecimalPlaces = 1
-            numIN6fault.Value = CDec(inVfault(5))
+            numIN6fault.Value = Math.Min(Math.Max(CDec(inVfault(5)), numIN6fault.Minimum), numIN6fault.Maximum)
 
         Else
             'sono in millivolt
@@ -242,12 +240,12 @@ Partial Public Class Procedura_guidata
             numIN5fault.Minimum = CDec(-327.68)
             numIN5fault.Maximum = CDec(327.67)
             numIN5fault.DecimalPlaces = 2
-            numIN5fault.Value = CDec(inVfault(4))
+            numIN5fault.Value = Math.Min(Math.Max(CDec(inVfault(4)), numIN5fault.Minimum), numIN5fault.Maximum)
 
             numIN6fault.Minimum = CDec(-327.68)
             numIN6fault.Maximum = CDec(327.67)
             numIN6fault.DecimalPlaces = 2
-            numIN6fault.Value = CDec(inVfault(5))
+            numIN6fault.Value = Math.Min(Math.Max(CDec(inVfault(5)), numIN6fault.Minimum), numIN6fault.Maximum)
 
 
         End If
@@ -319,12 +317,12 @@ Partial Public Class Procedura_guidata
             numIN7fault.Minimum = CDec(-3276.7)
             numIN7fault.Maximum = CDec(3276.7)
             numIN7fault.DecimalPlaces = 1
-            numIN7fault.Value = CDec(inVfault(6))
+            numIN7fault.Value = Math.Min(Math.Max(CDec(inVfault(6)), numIN7fault.Minimum), numIN7fault.Maximum)
 
             numIN8fault.Minimum = CDec(-3276.7)
             numIN8fault.Maximum = CDec(3276.7)
             numIN8fault.DecimalPlaces = 1
-            numIN8fault.Value = CDec(inVfault(7))
+            numIN8fault.Value = Math.Min(Math.Max(CDec(inVfault(7)), numIN8fault.Minimum), numIN8fault.Maximum)
 
         Else
             'sono in millivolt
@@ -335,12 +333,12 @@ Partial Public Class Procedura_guidata
             numIN7fault.Minimum = CDec(-327.68)
             numIN7fault.Maximum = CDec(327.67)
             numIN7fault.DecimalPlaces = 2
-            numIN7fault.Value = CDec(inVfault(6))
+            numIN7fault.Value = Math.Min(Math.Max(CDec(inVfault(6)), numIN7fault.Minimum), numIN7fault.Maximum)
 
             numIN8fault.Minimum = CDec(-327.68)
             numIN8fault.Maximum = CDec(327.67)
             numIN8fault.DecimalPlaces = 2
-            numIN8fault.Value = CDec(inVfault(7))
+            numIN8fault.Value = Math.Min(Math.Max(CDec(inVfault(7)), numIN8fault.Minimum), numIN8fault.Maximum)
 
 
         End If

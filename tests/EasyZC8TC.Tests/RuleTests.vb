@@ -34,6 +34,15 @@ Public Class RuleTests
             Assert.Equal(-327.68D, p.Altro.Minimum)
             p.Unit.SelectedIndex = 0
             Assert.Equal({"°C", "3276.7", "1"}, {p.Lbl.Text, CStr(p.Num.Maximum), CStr(p.Num.DecimalPlaces)})
+            ' a value beyond the mV range shows at its limit and comes back in °C; later edits still redraw
+            p.Num.Value = 500D
+            p.Unit.SelectedIndex = 1
+            Assert.Equal(327.67D, p.Num.Value)
+            p.Fault.SelectedIndex = 1
+            Assert.False(p.Num.Visible)
+            p.Fault.SelectedIndex = 0
+            p.Unit.SelectedIndex = 0
+            Assert.Equal(500D, p.Num.Value)
             f.btnAvanti.PerformClick()
         Next
         Chiudi(f)
