@@ -103,20 +103,20 @@ Partial Public Class Procedura_guidata
             ' Only the text before the first space is used as the baud rate, so an item like "9600
             ' ..." gives "9600". An item with no space makes Substring throw, and the Catch below
             ' absorbs it.
-            Dim x1 As String = cmbModbusBaud.Items(cmbModbusBaud.SelectedIndex)
-            x1 = x1.Substring(0, x1.IndexOf(" "))
-            Dim x2 As Parity
+            Dim sbaud As String = cmbModbusBaud.Items(cmbModbusBaud.SelectedIndex)
+            sbaud = sbaud.Substring(0, sbaud.IndexOf(" "))
+            Dim MyParity As Parity
             ' Parity combo index 0 is None, 2 is Even, and any other index is Odd.
             If Me.cmbModbusParity.SelectedIndex = 0 Then
-                x2 = Parity.None
+                MyParity = Parity.None
             Else
                 If Me.cmbModbusParity.SelectedIndex = 2 Then
-                    x2 = Parity.Even
+                    MyParity = Parity.Even
                 Else
-                    x2 = Parity.Odd
+                    MyParity = Parity.Odd
                 End If
             End If
-            mCom.Serial_Open(cmbModbusCom.Items(cmbModbusCom.SelectedIndex), x1, x2, 8, StopBits.One, 300, Handshake.None)
+            mCom.Serial_Open(cmbModbusCom.Items(cmbModbusCom.SelectedIndex), sbaud, MyParity, 8, StopBits.One, 300, Handshake.None)
 
             mRtu.Modbus_setSerial(mCom)
             mRtu.nRetry = 3
@@ -124,7 +124,7 @@ Partial Public Class Procedura_guidata
             mRtu.Timeout = 3000
             ' On failure the timer stops for later ticks and the wizard returns to state 1. This
             ' tick still goes on to the reads below.
-            If (Not checkConnected(cmbModbusCom.Items(cmbModbusCom.SelectedIndex), x1, x2, numModbusAddr.Value)) Then
+            If (Not checkConnected(cmbModbusCom.Items(cmbModbusCom.SelectedIndex), sbaud, MyParity, numModbusAddr.Value)) Then
                 Timer4.Stop()
                 visualizzaMsg(My.Resources.CambioParModbus)
                 txtStato.Text = My.Resources.StNonConnesso
@@ -464,7 +464,7 @@ Partial Public Class Procedura_guidata
         showHelp()
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHome.Click
+    Private Sub ButtonHome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHome.Click
 
         ' All three timers stop before returning to state 1, so no polling or port refresh keeps
         ' running behind the home page.
@@ -633,18 +633,18 @@ Partial Public Class Procedura_guidata
     ''' </summary>
     Private Sub Timer2_action()
         Try
-            Dim com1 As Integer = cmbModbusCom.SelectedIndex
-            Dim x() As String = mCom.Get_Serial()
+            Dim indCom As Integer = cmbModbusCom.SelectedIndex
+            Dim coms() As String = mCom.Get_Serial()
             ' The culture string sort followed by Reverse gives descending order, so COM1, COM2,
             ' COM3, COM10 become COM3, COM2, COM10, COM1.
-            Array.Sort(x)
-            Array.Reverse(x)
+            Array.Sort(coms)
+            Array.Reverse(coms)
             cmbModbusCom.Items.Clear()
-            For i As Integer = 0 To x.Length - 1
-                cmbModbusCom.Items.Add(x(i))
+            For i As Integer = 0 To coms.Length - 1
+                cmbModbusCom.Items.Add(coms(i))
             Next
-            If (x.Length > 0) Then
-                cmbModbusCom.SelectedIndex = com1
+            If (coms.Length > 0) Then
+                cmbModbusCom.SelectedIndex = indCom
             End If
         Catch ex As Exception
 
