@@ -105,7 +105,7 @@ Partial Public Class Procedura_guidata
     ''' SelectedIndex -1 makes Items(-1) throw, and the save then stops in its Catch.
     ''' </summary>
     Private Function encodeCmb(ByRef c As ComboBox) As String
-        Return CStr(c.Items(c.SelectedIndex)) & "," & [String].Format("{0}", c.SelectedIndex)
+        Return CStr(c.Items(c.SelectedIndex)) & "," & String.Format("{0}", c.SelectedIndex)
     End Function
 
     ''' <summary>

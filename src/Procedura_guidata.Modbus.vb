@@ -46,8 +46,7 @@ Partial Public Class Procedura_guidata
 
             'INVIO DI ADDRESS E BAUD
 
-            Dim reply() As Integer = {}
-            Dim s() As Byte = {}
+            Dim reply() As Integer
 
 
             ' Register 45 takes the new address and 46 the index of the new baud entry.
@@ -462,10 +461,9 @@ Partial Public Class Procedura_guidata
 
             'LETTURA INDIRIZZO E BAUD DI TRASMISSIONE
 
-            Dim reply() As Integer = {}
+            Dim reply() As Integer
 
             pBar2.Value = 12
-            reply = New Integer(2) {}
             ' An empty array means the read failed.
             reply = mRtu.Read_Holding_Registers(45, 2)
 
@@ -484,7 +482,6 @@ Partial Public Class Procedura_guidata
             '-----------------------------------------------------------
 
             'CONFIGURAZIONE OFF-ON
-            reply = New Integer(6) {}
             ' 17 registers from 26: word 0 holds the alarm flags and words 1..16 hold the eight
             ' thresholds stored at 27..42.
             reply = mRtu.Read_Holding_Registers(26, 17)
@@ -570,7 +567,6 @@ Partial Public Class Procedura_guidata
 
 
             'CONFIGURAZIONE INGRESSI
-            reply = New Integer(0) {}
             reply = mRtu.Read_Holding_Registers(309, 8) 'IN1-2
             If reply.Length = 0 Then
                 rcvModbusError(Nothing)
@@ -598,7 +594,6 @@ Partial Public Class Procedura_guidata
 
             pBar2.Value = 48
 
-            reply = New Integer(0) {}
             reply = mRtu.Read_Holding_Registers(409, 8) 'IN3-4
             If reply.Length = 0 Then
                 rcvModbusError(Nothing)
@@ -624,7 +619,6 @@ Partial Public Class Procedura_guidata
 
             pBar2.Value = 60
 
-            reply = New Integer(0) {}
 
             reply = mRtu.Read_Holding_Registers(309, 8)
             If reply.Length = 0 Then
@@ -651,7 +645,6 @@ Partial Public Class Procedura_guidata
 
             pBar2.Value = 72
 
-            reply = New Integer(0) {}
             reply = mRtu.Read_Holding_Registers(509, 8) 'IN5-6
             If reply.Length = 0 Then
                 rcvModbusError(Nothing)
@@ -677,7 +670,6 @@ Partial Public Class Procedura_guidata
 
             pBar2.Value = 84
 
-            reply = New Integer(0) {}
             reply = mRtu.Read_Holding_Registers(309, 8)
             If reply.Length = 0 Then
                 rcvModbusError(Nothing)
@@ -703,7 +695,6 @@ Partial Public Class Procedura_guidata
 
             pBar2.Value = 95
 
-            reply = New Integer(0) {}
             reply = mRtu.Read_Holding_Registers(609, 8) 'IN7-8
             If reply.Length = 0 Then
                 rcvModbusError(Nothing)

@@ -266,7 +266,6 @@ Partial Public Class Procedura_guidata
     Private Function ricercaOffline() As Boolean
 
         Dim coms() As String
-        ReDim coms(-1)
 
         coms = mCom.Get_Serial() ' Legge l'elenco delle porte
 
@@ -394,8 +393,7 @@ Partial Public Class Procedura_guidata
             mRtu.Address = addr
 
             'leggo il valore 0 in holding (valore conosciuto)
-            Dim ris() As Integer = {}
-            ris = mRtu.Read_Holding_Registers(0, 1)
+            Dim ris() As Integer = mRtu.Read_Holding_Registers(0, 1)
 
             ' Accepts the device only when register 0 equals 28 or has 28 in its high byte, so any
             ' value from 7168 to 7423 also passes. On a mismatch the port is closed here; on a
@@ -439,8 +437,7 @@ Partial Public Class Procedura_guidata
 
             ' VIENE LETTO IL FW
 
-            Dim ris() As Integer = {}
-            ris = mRtu.Read_Holding_Registers(1, 1)
+            Dim ris() As Integer = mRtu.Read_Holding_Registers(1, 1)
             ' fw is updated only when exactly one register comes back. Any read that doesn't throw
             ' returns True, and the port is always closed before returning.
             If ris.Length = 1 Then

@@ -137,7 +137,7 @@ Partial Public Class Procedura_guidata
             If (mCom.Serial_isOpen()) Then
                 mCom.Serial_Close()
             End If
-            Dim rx_values(-1) As Integer
+            Dim rx_values() As Integer
             pBarReading.Value = 10
 
             ' One flag per channel pair: index 0 covers IN1/IN2 and index 3 covers IN7/IN8. It
@@ -697,10 +697,8 @@ Partial Public Class Procedura_guidata
 
     Private Sub btn_sendClone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_sendClone.Click
         If offline Then
-            Dim r As Boolean
             ' In offline mode a device must be found first. Otherwise nothing is sent.
-            r = ricercaOffline()
-            If (Not r) Then
+            If Not ricercaOffline() Then
                 visualizzaMsg(My.Resources.impostaAddrModbus1)
                 Exit Sub
             End If
@@ -749,9 +747,7 @@ Partial Public Class Procedura_guidata
 
     Private Sub Btn_InviaCfg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_InviaCfg.Click
         If (offline) Then
-            Dim r As Boolean
-            r = ricercaOffline()
-            If (r = False) Then
+            If Not ricercaOffline() Then
                 stato = 6
                 nuovaTab()
                 btnIndietro.Enabled = True
