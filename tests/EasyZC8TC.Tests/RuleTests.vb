@@ -3,7 +3,7 @@ Imports EasyZC8TC
 Imports R = EasyZC8TC.My.Resources.Resources
 
 ''' <summary>
-''' The rules the jobs rest on: the input pages' fault fields and ranges, and the load errors.
+''' The rules under the wizard's tasks: the input pages' fault fields and ranges, and the load errors.
 ''' </summary>
 Public Class RuleTests
 

@@ -5,7 +5,7 @@ Imports R = EasyZC8TC.My.Resources.Resources
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' One test a job of the wizard, against the stand-in ZC8TC on /dev/ttyUSB0 (address 1, firmware
+''' The wizard's tasks, one test each, against the stand-in ZC8TC on /dev/ttyUSB0 (address 1, firmware
 ''' 100, started by the README's test command with 2=235 3=-120 4=1234 5=-250 10=2064).
 ''' </summary>
 Public Class WizardTests
